@@ -12,7 +12,7 @@ Public Class RoofGeneratorTests
 
     Private ReadOnly Settings As FDS_RoofGenerator.My.MySettings = FDS_RoofGenerator.My.MySettings.Default
     Private ReadOnly ProgramFolder As String = FDS_RoofGenerator.My.MyProject.Application.Info.DirectoryPath
-    Private ReadOnly Form As New frmMain
+    Private ReadOnly MainForm As New frmMain
 
     Public Sub New()
         Settings.Reset()
@@ -22,7 +22,7 @@ Public Class RoofGeneratorTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        Form.Dispose()
+        MainForm.Dispose()
     End Sub
 
     ''' <summary>Clicks the button and closes each message box it opens; returns how many.</summary>
@@ -31,7 +31,7 @@ Public Class RoofGeneratorTests
         Using timer As New Timer With {.Interval = 50}
             AddHandler timer.Tick, Sub()
                                        For Each open As Form In Application.OpenForms
-                                           If open IsNot Form Then open.Close() : answered += 1 : Exit For
+                                           If open IsNot MainForm Then open.Close() : answered += 1 : Exit For
                                        Next
                                    End Sub
             timer.Start()
@@ -52,41 +52,41 @@ Public Class RoofGeneratorTests
     <Fact>
     Public Sub StartShowsTheSavedValuesInAllTenBoxes()
         Settings.Height = 30
-        Form.Show()
+        MainForm.Show()
         Assert.Equal({"5", "5", "10", "20", "2", "0.5", "1", "20", "20", "30"},
-                     {Form.txt_Xmax.Text, Form.txt_Ymax.Text, Form.txt_Zmin.Text, Form.txt_Zmax.Text, Form.txtSlope.Text,
-                      Form.txtCellSize.Text, Form.txtThickness.Text, Form.txtLength.Text, Form.txtWidth.Text, Form.txtHeight.Text})
+                     {MainForm.txt_Xmax.Text, MainForm.txt_Ymax.Text, MainForm.txt_Zmin.Text, MainForm.txt_Zmax.Text, MainForm.txtSlope.Text,
+                      MainForm.txtCellSize.Text, MainForm.txtThickness.Text, MainForm.txtLength.Text, MainForm.txtWidth.Text, MainForm.txtHeight.Text})
     End Sub
 
     <Fact>
     Public Sub LeavingACheckedBoxWithNonNumericOrEmptyTextTurnsItToZero()
-        Form.Show()
-        Form.txtSlope.Focus()
-        Form.txtSlope.Text = "two"
-        Form.txtLength.Focus()
-        Form.txtLength.Text = ""
-        Form.txtWidth.Focus()
-        Assert.Equal("0", Form.txtSlope.Text)
-        Assert.Equal("0", Form.txtLength.Text)
-        Assert.Equal("20", Form.txtWidth.Text)
+        MainForm.Show()
+        MainForm.txtSlope.Focus()
+        MainForm.txtSlope.Text = "two"
+        MainForm.txtLength.Focus()
+        MainForm.txtLength.Text = ""
+        MainForm.txtWidth.Focus()
+        Assert.Equal("0", MainForm.txtSlope.Text)
+        Assert.Equal("0", MainForm.txtLength.Text)
+        Assert.Equal("20", MainForm.txtWidth.Text)
     End Sub
 
     <Fact>
     Public Sub ResetPutsTheDefaultsBackInSettingsAndBoxes()
         Settings.Cell = 2
-        Form.Show()
-        Form.txtLength.Text = "40"
-        Form.cmd_reset.PerformClick()
+        MainForm.Show()
+        MainForm.txtLength.Text = "40"
+        MainForm.cmd_reset.PerformClick()
         Assert.Equal(0.5, Settings.Cell)
-        Assert.Equal("0.5", Form.txtCellSize.Text)
-        Assert.Equal("20", Form.txtLength.Text)
+        Assert.Equal("0.5", MainForm.txtCellSize.Text)
+        Assert.Equal("20", MainForm.txtLength.Text)
     End Sub
 
     <Fact>
     Public Sub CloseSavesTheBoxesForTheNextStart()
-        Form.Show()
-        Form.txtLength.Text = "30"
-        Form.cmdClose.PerformClick()
+        MainForm.Show()
+        MainForm.txtLength.Text = "30"
+        MainForm.cmdClose.PerformClick()
         Assert.Equal(30.0, Settings.Length)
         Using nextStart As New frmMain
             nextStart.Show()
@@ -97,8 +97,8 @@ Public Class RoofGeneratorTests
     <Fact>
     Public Sub GenerateWritesRoofFdsAndRunsFdsAndSmokeview()
         File.WriteAllText(Path.Combine(ProgramFolder, "Roof.fds"), "old")
-        Form.Show()
-        Assert.Equal(0, ClickAnsweringMessages(Form.cmdOK))
+        MainForm.Show()
+        Assert.Equal(0, ClickAnsweringMessages(MainForm.cmdOK))
 
         Dim fds As String() = File.ReadAllLines(Path.Combine(ProgramFolder, "Roof.fds"))
         Assert.Equal("&HEAD CHID='Roof'/", fds(0))
@@ -115,18 +115,18 @@ Public Class RoofGeneratorTests
     <InlineData("txt_Ymax", "10.1")>
     <InlineData("txtThickness", "0.5")>
     Public Sub GenerateRefusesBadCornerOrThicknessAndWritesNothing(box As String, text As String)
-        Form.Show()
-        Form.Controls(box).Text = text
-        Assert.Equal(1, ClickAnsweringMessages(Form.cmdOK))
+        MainForm.Show()
+        MainForm.Controls(box).Text = text
+        Assert.Equal(1, ClickAnsweringMessages(MainForm.cmdOK))
         Assert.False(File.Exists(Path.Combine(ProgramFolder, "Roof.fds")))
     End Sub
 
     <Fact>
     Public Sub GenerateOnlyWarnsForASlopeBelowOneAndAcceptsHalfTheLength()
-        Form.Show()
-        Form.txtSlope.Text = "0.5"
-        Form.txt_Xmax.Text = "10"
-        Assert.Equal(1, ClickAnsweringMessages(Form.cmdOK))
+        MainForm.Show()
+        MainForm.txtSlope.Text = "0.5"
+        MainForm.txt_Xmax.Text = "10"
+        Assert.Equal(1, ClickAnsweringMessages(MainForm.cmdOK))
         Assert.True(File.Exists(Path.Combine(ProgramFolder, "Roof.fds")))
         WaitForSmokeviewFile()
     End Sub
