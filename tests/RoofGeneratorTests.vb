@@ -65,9 +65,12 @@ Public Class RoofGeneratorTests
         MainForm.txtSlope.Text = "two"
         MainForm.txtLength.Focus()
         MainForm.txtLength.Text = ""
+        MainForm.txtThickness.Focus()
+        MainForm.txtThickness.Text = ""
+        MainForm.txtHeight.Focus()
+        MainForm.txtHeight.Text = "x"
         MainForm.txtWidth.Focus()
-        Assert.Equal("0", MainForm.txtSlope.Text)
-        Assert.Equal("0", MainForm.txtLength.Text)
+        Assert.Equal({"0", "0", "0", "0"}, {MainForm.txtSlope.Text, MainForm.txtLength.Text, MainForm.txtThickness.Text, MainForm.txtHeight.Text})
         Assert.Equal("20", MainForm.txtWidth.Text)
     End Sub
 
