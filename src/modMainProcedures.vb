@@ -20,7 +20,7 @@ Module modMainProcedures
                 ' Integer conversion rounds the cell counts. If this fails, str stays Nothing and
                 ' the mesh line is empty.
                 Dim iX As Integer = .Length / .Cell, iY As Integer = .Width / .Cell, iZ As Integer = .Height / .Cell
-                Dim xb As String = "0.0," & .Length, yb As String = "0.0," & .Width, zb As String = "0.0," & .Height
+                Dim xb As String = "0.0," & .Length.ToString(Globalization.CultureInfo.InvariantCulture), yb As String = "0.0," & .Width.ToString(Globalization.CultureInfo.InvariantCulture), zb As String = "0.0," & .Height.ToString(Globalization.CultureInfo.InvariantCulture)
                 str = "&MESH ID='Atrium', IJK=" & iX & "," & iY & "," & iZ & ", XB=" & xb & "," & yb & "," & zb & "/"
             End With
         Catch ex As Exception
@@ -103,19 +103,19 @@ Module modMainProcedures
 
         ' Block height is Cell times the whole part of Thickness. For example, Thickness 2.7 and
         ' Cell 0.5 give 1.00.
-        Dim z1 As String = FormatNumber(h, 2) & "," & FormatNumber(h + My.Settings.Cell * Int(My.Settings.Thickness), 2)
+        Dim z1 As String = h.ToString("0.00", Globalization.CultureInfo.InvariantCulture) & "," & (h + My.Settings.Cell * Int(My.Settings.Thickness)).ToString("0.00", Globalization.CultureInfo.InvariantCulture)
         Return z1
     End Function
 
     Public Function Lower(ByVal IJK As Integer) As String
         Dim h As Single = My.Settings.Cell
-        Return FormatNumber(IJK * h, 2)
+        Return (IJK * h).ToString("0.00", Globalization.CultureInfo.InvariantCulture)
 
     End Function
 
     Public Function Upper(ByVal IJK As Integer) As String
         Dim h As Single = My.Settings.Cell
-        Return FormatNumber(IJK * h + h, 2)
+        Return (IJK * h + h).ToString("0.00", Globalization.CultureInfo.InvariantCulture)
     End Function
 
     Public Sub LoadFDSandSmokeView(ByVal FDSText As String)

@@ -113,6 +113,20 @@ Public Class RoofGeneratorTests
         Assert.Contains("OBST 1681", WaitForSmokeviewFile())
     End Sub
 
+    <Fact>
+    Public Sub GenerateWritesPointDecimalsUnderACommaCulture()
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Settings.Length = 20.5
+            Dim fds As String() = GenerateFDS().Split({vbCrLf}, StringSplitOptions.None)
+            Assert.Equal("&MESH ID='Atrium', IJK=41,40,50, XB=0.0,20.5,0.0,20,0.0,25/", fds(2))
+            Assert.Equal("&OBST ID='Roof', XB=0.00,0.50,0.00,0.50,10.98,11.48/", fds(3))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
+
     <Theory>
     <InlineData("txt_Xmax", "10.1")>
     <InlineData("txt_Ymax", "10.1")>
