@@ -31,10 +31,10 @@ Module modMainProcedures
     Private Function GenerateObstructions() As String
         Dim str As String = "", X As String, Y As String, z As String
         With My.Settings
-            ' The bound is inclusive, so Length/Cell + 1 columns are visited.
-            For I As Integer = 0 To .Length / .Cell
+            ' One column and row per mesh cell, as the bounds are inclusive.
+            For I As Integer = 0 To .Length / .Cell - 1
                 X = Lower(I) & "," & Upper(I)
-                For J As Integer = 0 To .Width / .Cell
+                For J As Integer = 0 To .Width / .Cell - 1
                     Y = Lower(J) & "," & Upper(J)
                     z = GetZCell(I, J)
                     ' Cells whose height is not a number get no block.

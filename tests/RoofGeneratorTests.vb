@@ -107,10 +107,10 @@ Public Class RoofGeneratorTests
         Assert.Equal("&HEAD CHID='Roof'/", fds(0))
         Assert.Equal("&TIME T_END=0.0/", fds(1))
         Assert.Equal("&MESH ID='Atrium', IJK=40,40,50, XB=0.0,20,0.0,20,0.0,25/", fds(2))
-        Assert.Equal(41 * 41, fds.Count(Function(line) line.StartsWith("&OBST ID='Roof', XB=")))
+        Assert.Equal(40 * 40, fds.Count(Function(line) line.StartsWith("&OBST ID='Roof', XB=")))
         Assert.Equal("&TAIL /", fds.Last())
         Assert.True(File.Exists(Path.Combine(ProgramFolder, "fdsStarter.bat")))
-        Assert.Contains("OBST 1681", WaitForSmokeviewFile())
+        Assert.Contains("OBST 1600", WaitForSmokeviewFile())
     End Sub
 
     <Fact>
