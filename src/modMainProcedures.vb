@@ -5,8 +5,6 @@ Module modMainProcedures
         Dim str As String = "&HEAD CHID='Roof'/" & vbCrLf
         str &= "&TIME T_END=0.0/" & vbCrLf
 
-        GenerateMesh()
-
         str &= GenerateMesh() & vbCrLf
         str &= GenerateObstructions() & vbCrLf
         str &= "&TAIL /" & vbCrLf
