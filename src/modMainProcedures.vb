@@ -101,8 +101,7 @@ Module modMainProcedures
 
         ' Block height is Cell times the whole part of Thickness. For example, Thickness 2.7 and
         ' Cell 0.5 give 1.00.
-        Dim z1 As String = h.ToString("0.00", Globalization.CultureInfo.InvariantCulture) & "," & (h + My.Settings.Cell * Int(My.Settings.Thickness)).ToString("0.00", Globalization.CultureInfo.InvariantCulture)
-        Return z1
+        Return h.ToString("0.00", Globalization.CultureInfo.InvariantCulture) & "," & (h + My.Settings.Cell * Int(My.Settings.Thickness)).ToString("0.00", Globalization.CultureInfo.InvariantCulture)
     End Function
 
     Public Function Lower(ByVal IJK As Integer) As String
