@@ -124,7 +124,7 @@ Module modMainProcedures
         If My.Computer.FileSystem.FileExists(fdsPath) Then My.Computer.FileSystem.DeleteFile(fdsPath)
         If My.Computer.FileSystem.FileExists(smvPath) Then My.Computer.FileSystem.DeleteFile(smvPath)
 
-        System.IO.File.WriteAllText(Path & "\Roof.fds", FDSText)
+        System.IO.File.WriteAllText(fdsPath, FDSText)
 
         Dim FDS As String
 
