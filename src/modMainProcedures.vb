@@ -105,14 +105,14 @@ Module modMainProcedures
     End Function
 
     Public Function Lower(ByVal IJK As Integer) As String
-        Dim h As Single = My.Settings.Cell
-        Return (IJK * h).ToString("0.00", Globalization.CultureInfo.InvariantCulture)
+        Dim cellSize As Single = My.Settings.Cell
+        Return (IJK * cellSize).ToString("0.00", Globalization.CultureInfo.InvariantCulture)
 
     End Function
 
     Public Function Upper(ByVal IJK As Integer) As String
-        Dim h As Single = My.Settings.Cell
-        Return (IJK * h + h).ToString("0.00", Globalization.CultureInfo.InvariantCulture)
+        Dim cellSize As Single = My.Settings.Cell
+        Return (IJK * cellSize + cellSize).ToString("0.00", Globalization.CultureInfo.InvariantCulture)
     End Function
 
     Public Sub LoadFDSandSmokeView(ByVal FDSText As String)
