@@ -3,7 +3,7 @@ Imports System.ComponentModel
 ''' Inputs live in My.Settings: loaded on open, saved on close and before generating.
 ''' </summary>
 Public Class frmMain
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         LoadSettings()
     End Sub
     Private Sub LoadSettings()
@@ -30,7 +30,7 @@ Public Class frmMain
         My.Settings.Height = txtHeight.Text
         My.Settings.Thickness = txtThickness.Text
     End Sub
-    Private Sub Form1_Closing(sender As Object, e As CancelEventArgs) Handles Me.Closing
+    Private Sub frmMain_Closing(sender As Object, e As CancelEventArgs) Handles Me.Closing
         SaveMySettings()
     End Sub
     Private Sub cmdClose_Click(sender As Object, e As EventArgs) Handles cmdClose.Click
