@@ -72,7 +72,7 @@ Public Class frmMain
         End If
 
     End Function
-    Private Sub TextBoxChanged(sender As Object, e As EventArgs) Handles txtSlope.LostFocus, txtLength.LostFocus, txt_Ymax.LostFocus, txt_Zmin.LostFocus, txt_Zmax.LostFocus, txtWidth.LostFocus, txt_Xmax.LostFocus, txtCellSize.LostFocus, txtThickness.LostFocus, txtHeight.LostFocus
+    Private Sub TextBoxLostFocus(sender As Object, e As EventArgs) Handles txtSlope.LostFocus, txtLength.LostFocus, txt_Ymax.LostFocus, txt_Zmin.LostFocus, txt_Zmax.LostFocus, txtWidth.LostFocus, txt_Xmax.LostFocus, txtCellSize.LostFocus, txtThickness.LostFocus, txtHeight.LostFocus
         '-----------Summary ------------
         'Anytime any text box has focus lost this method will check the input
         'to ensure its numeric.
